@@ -253,7 +253,7 @@ Partial Friend Class oFmSho
 		Static rShrAngPre As Object
 		Dim oPen As Object
 		
-		oPen = New Pen(Color.Cyan)
+		oPen = New Pen(Me.BackColor)
 		
 		Dim x1 As Single, x2 As Single
 		Dim y1 As Single, y2 As Single
@@ -282,6 +282,7 @@ Partial Friend Class oFmSho
 		y2 = KtoP(1, (-50 + cCrankRad * Math.Cos(umSim.rShrAngMea)))
 		rShrAngPre = umSim.rShrAngMea
 		
+		oPen = New Pen(Color.Cyan)
 		CreateGraphics.DrawLine(oPen, x1, y1, x2, y2)
 		
 		oPcTop.Top = KtoP(1, umSim.rShrTopY)
@@ -339,7 +340,7 @@ Partial Friend Class oFmSho
 		oLbTail.SetBounds(VB6.TwipsToPixelsX(umSim.uTail.rLft), VB6.TwipsToPixelsY(umSim.uTail.rTop), 0, 0, BoundsSpecified.X Or BoundsSpecified.Y)
 
 
-		Dim new_width As Integer = KtoP(0, umSim.uTail.rWid)
+		Dim new_width As Integer = KtoP(0, umSim.uTail.rWid + umSim.uTail.rLft)
 		Dim new_left As Integer = KtoP(0, umSim.uTail.rLft)
 		
 		oLbTail.Width = new_width - new_left
