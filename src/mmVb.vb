@@ -55,7 +55,7 @@ Public Class MMVb
 	'MMInit must be called before calling MMMap.
 
 	Private Declare Function MMMap Lib "MMLibrary.dll" _
-					(ByRef memName As String, _
+					(ByVal memName As String, _
 					 ByVal flag As Integer, _
 					 ByRef addr As Integer, _
 					 ByRef size As UInteger) As Integer

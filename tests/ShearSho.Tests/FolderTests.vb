@@ -77,19 +77,8 @@ Public Class FolderTests
 			mmLib.SetSim(sim)
 		Next
 
-		Using form As New oFmSho
-			form.Show()
-			form.oTxFolder.Text = folder
-			form.oPbApply.PerformClick()
-			Dim until As Date = Now.AddSeconds(1)
-			While Now < until
-				Application.DoEvents()
-				Threading.Thread.Sleep(10)
-			End While
-
-			Dim green As Integer = ColorTranslator.FromOle(&HFF00&).ToArgb()
-			Dim grey As Integer = ColorTranslator.FromOle(&H808080).ToArgb()
-			Assert.Equal({grey, green, grey}, {form.oLbHv(1).BackColor.ToArgb(), form.oLbHv(2).BackColor.ToArgb(), form.oLbHv(3).BackColor.ToArgb()})
+		Using form As oFmSho = Window.ApplyAndTick(folder)
+			Assert.Equal({Grey, Green, Grey}, Window.ValveColors(form))
 			Assert.False(form.oLnPcTop(2).Visible)
 			Assert.Equal(form.BackColor, form.oLbBotPc(2).BackColor)
 			Assert.True(form.oLnPcTop(1).Visible)

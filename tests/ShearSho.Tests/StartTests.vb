@@ -1,7 +1,5 @@
 Option Strict On
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 Public Class StartTests
 
 	<Fact>
