@@ -41,31 +41,33 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
 	End Class
 
 	''' <summary>
-	''' A twip is 1/1440 inch; pixels per inch come from the screen.
+	''' A twip is 1/1440 inch; pixels per inch come from the screen, read once, since the timer
+	''' converts on every tick.
 	''' </summary>
 	Public Module Support
 		Private Const TwipsPerInch As Double = 1440
+		Private ReadOnly dpi As SizeF = ReadScreenDpi()
 
-		Private Function ScreenDpi() As SizeF
+		Private Function ReadScreenDpi() As SizeF
 			Using g As Graphics = Graphics.FromHwnd(IntPtr.Zero)
 				Return New SizeF(g.DpiX, g.DpiY)
 			End Using
 		End Function
 
 		Public Function PixelsToTwipsX(ByVal x As Double) As Double
-			Return x * TwipsPerInch / ScreenDpi().Width
+			Return x * TwipsPerInch / dpi.Width
 		End Function
 
 		Public Function PixelsToTwipsY(ByVal y As Double) As Double
-			Return y * TwipsPerInch / ScreenDpi().Height
+			Return y * TwipsPerInch / dpi.Height
 		End Function
 
 		Public Function TwipsToPixelsX(ByVal x As Double) As Double
-			Return x * ScreenDpi().Width / TwipsPerInch
+			Return x * dpi.Width / TwipsPerInch
 		End Function
 
 		Public Function TwipsToPixelsY(ByVal y As Double) As Double
-			Return y * ScreenDpi().Height / TwipsPerInch
+			Return y * dpi.Height / TwipsPerInch
 		End Function
 
 		Public Function Format(ByVal expression As Object, Optional ByVal style As String = "") As String
