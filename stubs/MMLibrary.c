@@ -1,7 +1,8 @@
 /* Stand-in for the native common-memory library MMLibrary.dll, which is not to be had here: the
    five functions that MMVb declares. A named area is POSIX shared memory (/dev/shm) shared by
-   every process that names it, mapped below 2^31 because MMVb keeps addresses in 32-bit
-   Integers. Locks are fcntl record locks on the area, one byte per lock number. */
+   every process that names it, mapped below 2^31 (at a hint address, one per area) because MMVb
+   keeps addresses in 32-bit Integers. Locks are fcntl record locks on the area, one byte per
+   lock number. */
 #define _GNU_SOURCE
 #include <errno.h>
 #include <fcntl.h>
@@ -66,7 +67,8 @@ int MMMap(const char *name, int flag, int *addr, unsigned int *size)
         close(fd);
         return MM_CANNOT_MAP;
     }
-    p = mmap(NULL, AREA_SIZE, PROT_READ | PROT_WRITE, MAP_SHARED | MAP_32BIT, fd, 0);
+    p = mmap((void *)(0x20000000u + (uintptr_t)area_count * AREA_SIZE), AREA_SIZE,
+             PROT_READ | PROT_WRITE, MAP_SHARED, fd, 0);
     if (p == MAP_FAILED || (uintptr_t)p + AREA_SIZE > 0x80000000u) {
         if (p != MAP_FAILED)
             munmap(p, AREA_SIZE);
