@@ -73,6 +73,16 @@ Public Class MMVb
 					 ByVal dest As Integer, _
 					 ByVal bytes As Integer) As Integer
 
+	Private Declare Function MMCopyVRL Lib "MMLibrary.dll" Alias "MMCopy" _
+					(ByVal src As Integer, _
+					 ByRef dest As Long, _
+					 ByVal bytes As Integer) As Integer
+
+	Private Declare Function MMCopyRLV Lib "MMLibrary.dll" Alias "MMCopy" _
+					(ByRef src As Long, _
+					 ByVal dest As Integer, _
+					 ByVal bytes As Integer) As Integer
+
 	Private Declare Function MMCopyVRS Lib "MMLibrary.dll" Alias "MMCopy" _
 					(ByVal src As Integer, _
 					 ByRef dest As Single, _
@@ -164,7 +174,7 @@ Public Class MMVb
 
 			' Array layout is an 8-byte element count, then the elements packed from offset 8.
 			' Three doubles take 8 + 3 * 8 = 32 bytes.
-			MMCopyVRI(memoryAddr, numElements, 8)
+			MMCopyVRL(memoryAddr, numElements, 8)
 			ReDim ret(CInt(numElements - 1))
 			MMCopyVRD(memoryAddr + 8, ret(0), CInt(numElements * 8))
 
@@ -200,7 +210,7 @@ Public Class MMVb
 			End If
 
 			' The count is written before the data, inside the same lock when one is used.
-			MMCopyRIV(numElements, memoryAddr, 8)
+			MMCopyRLV(numElements, memoryAddr, 8)
 			MMCopyRDV(value(0), memoryAddr + 8, CInt(8 * numElements))
 
 			If (lockNumber <> -1) Then
@@ -310,7 +320,7 @@ Public Class MMVb
 				End If
 			End If
 
-			MMCopyVRI(memoryAddr, numElements, 8)
+			MMCopyVRL(memoryAddr, numElements, 8)
 			Dim ret(CInt(numElements - 1)) As Single
 			' Singles are 4 bytes, so ten of them take 8 + 10 * 4 = 48 bytes.
 			MMCopyVRS(memoryAddr + 8, ret(0), CInt(numElements * 4))
@@ -344,7 +354,7 @@ Public Class MMVb
 				End If
 			End If
 
-			MMCopyRIV(numElements, memoryAddr, 8)
+			MMCopyRLV(numElements, memoryAddr, 8)
 			MMCopyRSV(value(0), memoryAddr + 8, CInt(4 * numElements))
 
 			If (lockNumber <> -1) Then
@@ -387,7 +397,7 @@ Public Class MMVb
 				End If
 			End If
 
-			MMCopyVRI(memoryAddr, numElements, 8)
+			MMCopyVRL(memoryAddr, numElements, 8)
 			Dim ret(CInt(numElements - 1)) As Integer
 			MMCopyVRI(memoryAddr + 8, ret(0), CInt(numElements * 4))
 
@@ -420,7 +430,7 @@ Public Class MMVb
 				End If
 			End If
 
-			MMCopyRIV(numElements, memoryAddr, 8)
+			MMCopyRLV(numElements, memoryAddr, 8)
 			MMCopyRIV(value(0), memoryAddr + 8, CInt(4 * numElements))
 
 			If (lockNumber <> -1) Then
