@@ -34,7 +34,7 @@ Public Structure utSim
 'Compiler gives warning 41997 due to rTabSpdMea being followed by bShrPho.
 'Note that we can ignore it since the compiler does produce the correct order.
 	Dim rTabSpdMea as single				'Table speed measured
-	<VBFixedArray(5), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=5)> Dim bShrPho() As Boolean			'Photo eyes
+	<VBFixedArray(5), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=6)> Dim bShrPho() As Boolean			'Photo eyes
 		Dim uHead As utRectangle					'Head rectangle
 		Dim uBody As utRectangle					'Body rectangle
 		Dim uTail As utRectangle					'Tail rectangle
@@ -44,9 +44,9 @@ Public Structure utSim
 	Dim rShrBotY as single				'Shear bottom position y
 
 	Public Sub Initialize()
-		' Call before marshalling: bounds 0 to 4 give the five elements that SizeConst:=5 lays out
-		' inline.
-		ReDim bShrPho(4)
+		' Call before marshalling: bounds 0 to 5 give the six elements that VBFixedArray(5) puts in
+		' the files and SizeConst:=6 lays out inline.
+		ReDim bShrPho(5)
 	End Sub
 End Structure
 End Module

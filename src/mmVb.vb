@@ -274,7 +274,7 @@ Public Class MMVb
 
 		p = New IntPtr(memoryAddr)
 		' The marshalled layout is written over the slot at memoryAddr. utSim needs Initialize
-		' first so bShrPho has its five elements.
+		' first so bShrPho has its six elements.
 		Marshal.StructureToPtr(str, p, False)
 
 		If (lockNumber <> -1) Then
