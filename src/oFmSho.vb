@@ -252,6 +252,7 @@ Partial Friend Class oFmSho
 		
 		Static rShrAngPre As Object
 		Dim oPen As Object
+		Dim oGr As Graphics = CreateGraphics()
 		
 		oPen = New Pen(Me.BackColor)
 		
@@ -266,7 +267,8 @@ Partial Friend Class oFmSho
 		x2 = KtoP(0, cCrankRad * Math.Sin(rShrAngPre))
 		y2 = KtoP(1, (-50 + cCrankRad * Math.Cos(rShrAngPre)))
 		
-		CreateGraphics.DrawLine(oPen, x1, y1, x2, y2)
+		oGr.DrawLine(oPen, x1, y1, x2, y2)
+		oPen.Dispose()
 		
 		
 		' One step of wrapping only, so angles beyond 4π or below -2π stay out of range.
@@ -283,7 +285,9 @@ Partial Friend Class oFmSho
 		rShrAngPre = umSim.rShrAngMea
 		
 		oPen = New Pen(Color.Cyan)
-		CreateGraphics.DrawLine(oPen, x1, y1, x2, y2)
+		oGr.DrawLine(oPen, x1, y1, x2, y2)
+		oPen.Dispose()
+		oGr.Dispose()
 		
 		oPcTop.Top = KtoP(1, umSim.rShrTopY)
 		' rShrTopY is the top knife's lower edge, so the panel is lifted by its own height.
