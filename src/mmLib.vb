@@ -7,6 +7,7 @@ Module mmLib
 	'Outputs: ----
 	
 	Dim zmFolder As String
+	Dim zmUser As String
 	''' <summary>
 	''' One header serves all three blocks: every Get overwrites it, and every Set increments the
 	''' transfer counter from whatever it last held.
@@ -71,7 +72,8 @@ Module mmLib
 		  'Strip All Extra NULL Characters
 		  aUsr = Left(aUsr, InStr(aUsr, vbNullChar) - 1)
 		  ' The header field holds only 32 characters, so longer names are cut.
-		  umHeader.aUser = Left(Trim(aUsr), 32)
+		  zmUser = Left(Trim(aUsr), 32)
+		  umHeader.aUser = zmUser
 		Else
         Err.Raise(Err.LastDllError, , "A system call returned an error code of " & Err.LastDllError)
 		End If
@@ -178,9 +180,10 @@ Module mmLib
 		End If
 		End If
 		
-		' Stamp the revision and count the transfer before writing, so readers see both with the
-		' data.
+		' Stamp the revision and this program's user and count the transfer before writing, so
+		' readers see them with the data.
 		umHeader.rDDRev = 117
+		umHeader.aUser = zmUser
         umHeader.jXferCntr = CInt(umHeader.jXferCntr + 1)
 		If useMM Then
 		mmOpiH.setStruct(umHeader)
@@ -212,6 +215,7 @@ Module mmLib
 		End If
 		
 		umHeader.rDDRev = 31
+		umHeader.aUser = zmUser
         umHeader.jXferCntr = CInt(umHeader.jXferCntr + 1)
 		If useMM Then
 		mmPlcH.setStruct(umHeader)
@@ -242,6 +246,7 @@ Module mmLib
 		End If
 		
 		umHeader.rDDRev = 245
+		umHeader.aUser = zmUser
         umHeader.jXferCntr = CInt(umHeader.jXferCntr + 1)
 		If useMM Then
 		mmSimH.setStruct(umHeader)
