@@ -73,7 +73,6 @@ Module mmLib
 		  aUsr = Left(aUsr, InStr(aUsr, vbNullChar) - 1)
 		  ' The header field holds only 32 characters, so longer names are cut.
 		  zmUser = Left(Trim(aUsr), 32)
-		  umHeader.aUser = zmUser
 		Else
         Err.Raise(Err.LastDllError, , "A system call returned an error code of " & Err.LastDllError)
 		End If
