@@ -2,8 +2,7 @@ Option Strict On
 
 Module oMdDic
 	''' <summary>
-	''' These revisions reappear as the literals 117, 31 and 245 that mmLib stamps on write and
-	''' checks on read, so change both places together.
+	''' The block revisions that mmLib stamps on write and checks on read.
 	''' </summary>
 	Public Const lgRevOpi As Short = 117
 	Public Const lgRevPlc As Short = 31

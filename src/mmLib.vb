@@ -103,7 +103,7 @@ Module mmLib
 		
         ' A wrong revision only flags error 14. The data has already been copied into up, and the
         ' flag stays until the next Set.
-        If umHeader.rDDRev <> 117 Then
+        If umHeader.rDDRev <> lgRevOpi Then
 			umHeader.aErrBlk = "Opi"
 			umHeader.jErrCod = 14
 		End If
@@ -130,7 +130,7 @@ Module mmLib
 		FileGet(pmPlcFil, up, jmByteOne)
 		End If
 		
-        If umHeader.rDDRev <> 31 Then
+        If umHeader.rDDRev <> lgRevPlc Then
 			umHeader.aErrBlk = "Plc"
 			umHeader.jErrCod = 14
 		End If
@@ -157,7 +157,7 @@ Module mmLib
 		FileGet(pmSimFil, up, jmByteOne)
 		End If
 		
-        If umHeader.rDDRev <> 245 Then
+        If umHeader.rDDRev <> lgRevSim Then
 			umHeader.aErrBlk = "Sim"
 			umHeader.jErrCod = 14
 		End If
@@ -181,7 +181,7 @@ Module mmLib
 		
 		' Stamp the revision and this program's user and count the transfer before writing, so
 		' readers see them with the data.
-		umHeader.rDDRev = 117
+		umHeader.rDDRev = lgRevOpi
 		umHeader.aUser = zmUser
         umHeader.jXferCntr = CInt(umHeader.jXferCntr + 1)
 		If useMM Then
@@ -213,7 +213,7 @@ Module mmLib
 		End If
 		End If
 		
-		umHeader.rDDRev = 31
+		umHeader.rDDRev = lgRevPlc
 		umHeader.aUser = zmUser
         umHeader.jXferCntr = CInt(umHeader.jXferCntr + 1)
 		If useMM Then
@@ -244,7 +244,7 @@ Module mmLib
 		End If
 		End If
 		
-		umHeader.rDDRev = 245
+		umHeader.rDDRev = lgRevSim
 		umHeader.aUser = zmUser
         umHeader.jXferCntr = CInt(umHeader.jXferCntr + 1)
 		If useMM Then
