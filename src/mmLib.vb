@@ -39,7 +39,7 @@ Module mmLib
 	
 	Public Sub init(ByRef zpSharedPath As String)
 		'Purpose: Initialize Memory Management
-		'Inputs.: zpSharePath -> Path to find .Mem Files
+		'Inputs.: zpSharedPath -> Path to find .Mem Files
 		'Outputs: ----
 		Dim uErr As Integer
 		Dim aUsr As String
@@ -95,7 +95,7 @@ Module mmLib
 			my_memFirstTimeOpi = True
 			pmOpiFil = CShort(FreeFile())
 			' Read-only shared access lets the writing program keep the same file open.
-			FileOpen(pmOpiFil, zmFolder & "Opi.mem", OpenMode.Binary, OpenAccess.Read, OpenShare.Shared Or OpenShare.Shared)
+			FileOpen(pmOpiFil, zmFolder & "Opi.mem", OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
 		End If
 		FileGet(pmOpiFil, umHeader, 1)
 		FileGet(pmOpiFil, up, jmByteOne)
@@ -124,7 +124,7 @@ Module mmLib
 		If Not my_memFirstTimePlc Then
 			my_memFirstTimePlc = True
 			pmPlcFil = CShort(FreeFile())
-			FileOpen(pmPlcFil, zmFolder & "Plc.mem", OpenMode.Binary, OpenAccess.Read, OpenShare.Shared Or OpenShare.Shared)
+			FileOpen(pmPlcFil, zmFolder & "Plc.mem", OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
 		End If
 		FileGet(pmPlcFil, umHeader, 1)
 		FileGet(pmPlcFil, up, jmByteOne)
@@ -151,7 +151,7 @@ Module mmLib
 		If Not my_memFirstTimeSim Then
 			my_memFirstTimeSim = True
 			pmSimFil = CShort(FreeFile())
-			FileOpen(pmSimFil, zmFolder & "Sim.mem", OpenMode.Binary, OpenAccess.Read, OpenShare.Shared Or OpenShare.Shared)
+			FileOpen(pmSimFil, zmFolder & "Sim.mem", OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
 		End If
 		FileGet(pmSimFil, umHeader, 1)
 		FileGet(pmSimFil, up, jmByteOne)
@@ -183,7 +183,7 @@ Module mmLib
 		' readers see them with the data.
 		umHeader.rDDRev = lgRevOpi
 		umHeader.aUser = zmUser
-        umHeader.jXferCntr = CInt(umHeader.jXferCntr + 1)
+        umHeader.jXferCntr = umHeader.jXferCntr + 1
 		If useMM Then
 		mmOpiH.setStruct(umHeader)
 		mmOpi.setStruct(up)
@@ -215,7 +215,7 @@ Module mmLib
 		
 		umHeader.rDDRev = lgRevPlc
 		umHeader.aUser = zmUser
-        umHeader.jXferCntr = CInt(umHeader.jXferCntr + 1)
+        umHeader.jXferCntr = umHeader.jXferCntr + 1
 		If useMM Then
 		mmPlcH.setStruct(umHeader)
 		mmPlc.setStruct(up)
@@ -246,7 +246,7 @@ Module mmLib
 		
 		umHeader.rDDRev = lgRevSim
 		umHeader.aUser = zmUser
-        umHeader.jXferCntr = CInt(umHeader.jXferCntr + 1)
+        umHeader.jXferCntr = umHeader.jXferCntr + 1
 		If useMM Then
 		mmSimH.setStruct(umHeader)
 		mmSim.setStruct(up)
