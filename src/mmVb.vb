@@ -228,7 +228,7 @@ Public Class MMVb
 
 
 	Public Sub getStruct(ByRef str As Object)
-		Dim mmRet As Object
+		Dim mmRet As Integer
 		Dim p As IntPtr
 
 		If (lockNumber <> -1) Then
@@ -237,7 +237,7 @@ Public Class MMVb
 						   MirMem_SHARED_LOCK, _
 						   lockTimeout)
 			If mmRet <> 0 Then
-				Throw New MMVbException(CInt(mmRet))
+				Throw New MMVbException(mmRet)
 			End If
 		End If
 
@@ -253,13 +253,13 @@ Public Class MMVb
 						   MirMem_UNLOCK, _
 						   lockTimeout)
 			If mmRet <> 0 Then
-				Throw New MMVbException(CInt(mmRet))
+				Throw New MMVbException(mmRet)
 			End If
 		End If
 	End Sub
 
 	Public Sub setStruct(ByRef str As Object)
-		Dim mmRet As Object
+		Dim mmRet As Integer
 		Dim p As IntPtr
 
 		If (lockNumber <> -1) Then
@@ -268,7 +268,7 @@ Public Class MMVb
 						   MirMem_EXCLUSIVE_LOCK, _
 						   lockTimeout)
 			If mmRet <> 0 Then
-				Throw New MMVbException(CInt(mmRet))
+				Throw New MMVbException(mmRet)
 			End If
 		End If
 
@@ -283,7 +283,7 @@ Public Class MMVb
 						   MirMem_UNLOCK, _
 						   lockTimeout)
 			If mmRet <> 0 Then
-				Throw New MMVbException(CInt(mmRet))
+				Throw New MMVbException(mmRet)
 			End If
 		End If
 	End Sub
