@@ -119,7 +119,7 @@ Public Class MMVb
 	Public Sub New(ByVal memName As String, ByVal offset As Integer, Optional ByVal lock As Integer = -1, Optional ByVal lockTime As Integer = 10000 )
 		Dim iret As Integer
 		Dim addr As Integer
-		Dim baseAddr As Integer
+		Dim flag As Integer
 		Dim size As UInteger
 
 
@@ -136,7 +136,7 @@ Public Class MMVb
 
 		'Map the named memory as shared.
 
-		iret = MMMap(memName, baseAddr, addr, size)
+		iret = MMMap(memName, flag, addr, size)
 		' Any other code throws, so no instance is created.
 		If (iret = 0) Or _
 		   (iret = MMLIBRARY_MEMORY_ALREADY_MAPPED) Then
