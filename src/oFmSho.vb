@@ -175,10 +175,10 @@ Partial Friend Class oFmSho
 
 	Private Sub smShowBody()
 		
-		Dim new_width As Integer = KtoP(0, umSim.uBody.rWid + umSim.uBody.rLft)
+		Dim new_right As Integer = KtoP(0, umSim.uBody.rWid + umSim.uBody.rLft)
 		Dim new_left As Integer = KtoP(0, umSim.uBody.rLft)
 		
-		oLbBody.Width = new_width - new_left
+		oLbBody.Width = new_right - new_left
 		oLbBody.Left = new_left
 	End Sub
 
@@ -238,11 +238,11 @@ Partial Friend Class oFmSho
 		oLbHead.Visible = umSim.uHead.bVis
 		
 		
-		Dim new_width As Integer = KtoP(0, umSim.uHead.rWid + umSim.uHead.rLft)
+		Dim new_right As Integer = KtoP(0, umSim.uHead.rWid + umSim.uHead.rLft)
 		Dim new_left As Integer = KtoP(0, umSim.uHead.rLft)
 		
 		
-		oLbHead.Width = new_width - new_left
+		oLbHead.Width = new_right - new_left
 		oLbHead.Left = new_left
         
 	End Sub
@@ -344,10 +344,10 @@ Partial Friend Class oFmSho
 		oLbTail.SetBounds(VB6.TwipsToPixelsX(umSim.uTail.rLft), VB6.TwipsToPixelsY(umSim.uTail.rTop), 0, 0, BoundsSpecified.X Or BoundsSpecified.Y)
 
 
-		Dim new_width As Integer = KtoP(0, umSim.uTail.rWid + umSim.uTail.rLft)
+		Dim new_right As Integer = KtoP(0, umSim.uTail.rWid + umSim.uTail.rLft)
 		Dim new_left As Integer = KtoP(0, umSim.uTail.rLft)
 		
-		oLbTail.Width = new_width - new_left
+		oLbTail.Width = new_right - new_left
 		oLbTail.Left = new_left
 		
 	End Sub
