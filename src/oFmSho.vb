@@ -294,7 +294,7 @@ Partial Friend Class oFmSho
 		oPcTop.Top = oPcTop.Top - oPcTop.Height
 		oPcBot.Top = KtoP(1, umSim.rShrBotY)
 		
-		oPcPlaten.Top = KtoP(1, umSim.rShrTopY - 16)
+		oPcPlaten.Top = KtoP(1, umSim.rShrTopY - cgPlaten)
 	End Sub
 	
 	Private Sub smShowStatic()
