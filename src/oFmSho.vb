@@ -250,8 +250,8 @@ Partial Friend Class oFmSho
 	Private Sub smShowNife()
 		' --------------------------------- showTroncatrice
 		
-		Static rShrAngPre As Object
-		Dim oPen As Object
+		Static rShrAngPre As Single
+		Dim oPen As Pen
 		Dim oGr As Graphics = CreateGraphics()
 		
 		oPen = New Pen(Me.BackColor)
@@ -262,8 +262,8 @@ Partial Friend Class oFmSho
 		
 		x1 = KtoP(0, 0)
 		y1 = KtoP(1, -50)
-		' The crank pivots at (0, -50) with radius 10, and angle 0 points straight up. While
-		' rShrAngPre is still Nothing, it converts to 0.
+		' The crank pivots at (0, -50) with radius 10, and angle 0 points straight up. rShrAngPre
+		' starts at 0.
 		x2 = KtoP(0, cCrankRad * Math.Sin(rShrAngPre))
 		y2 = KtoP(1, (-50 + cCrankRad * Math.Cos(rShrAngPre)))
 		
