@@ -185,11 +185,7 @@ Partial Friend Class oFmSho
 	Private Sub smShowFoto()
 		' --------------------------------- smShowFoto
 		
-		Static oTlTopPc(0 To 4) As Object
-		
 		Static ix As Integer
-		
-		Static lPreBlink As Integer
 		
 		Static kFirstTimeDone As Boolean
 		
